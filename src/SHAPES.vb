@@ -9,6 +9,18 @@ Imports System.Drawing.Font
 
 <System.Drawing.ToolboxBitmap(GetType(System.Windows.Forms.UserControl))> <DefaultEvent("Click"), DefaultProperty("Shape")> Public Class SHAPES
 
+    Public Enum Shape_Value
+        Hexagon
+        Rectangle
+        Triangle
+        Round
+    End Enum
+
+    Public Enum Style_Value
+        Solid
+        Gradient
+    End Enum
+
     Private Delegate Sub Shape_ChangedEventHandler()
     Private Event Shape_Changed As Shape_ChangedEventHandler
 
