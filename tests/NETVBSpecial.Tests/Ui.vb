@@ -1,0 +1,76 @@
+Imports System.Threading
+
+' Runs the program's forms on one long-lived UI thread, as the program itself would, and answers
+' the modal windows it opens.
+Public Module Ui
+    Private Host As Form
+
+    ''' <summary>
+    ''' Runs Action on the UI thread and waits for it; an exception thrown there fails the test.
+    ''' </summary>
+    Public Sub Run(ByVal Action As Action)
+        If Host Is Nothing Then
+            Dim Ready As New ManualResetEvent(False)
+            Dim T As New Thread(Sub()
+                                    Host = New Form With {.ShowInTaskbar = False}
+                                    Dim H As IntPtr = Host.Handle
+                                    Ready.Set()
+                                    Application.Run()
+                                End Sub)
+            T.IsBackground = True
+            T.SetApartmentState(ApartmentState.STA)
+            T.Start()
+            Ready.WaitOne()
+        End If
+        Host.Invoke(Action)
+    End Sub
+
+    ''' <summary>
+    ''' Pumps messages until Condition holds or 20 seconds pass.
+    ''' </summary>
+    Public Function WaitFor(ByVal Condition As Func(Of Boolean)) As Boolean
+        Dim Until As Date = Now.AddSeconds(20)
+        While Not Condition() AndAlso Now < Until
+            Application.DoEvents()
+            Thread.Sleep(20)
+        End While
+        Return Condition()
+    End Function
+
+    ''' <summary>
+    ''' When a visible form that Match accepts opens, runs Answer on it once (Answer closes it).
+    ''' </summary>
+    Public Sub OnShown(ByVal Match As Func(Of Form, Boolean), ByVal Answer As Action(Of Form))
+        Dim Poll As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler Poll.Tick, Sub()
+                                  For Each F As Form In Application.OpenForms
+                                      If F.Visible AndAlso Match(F) Then
+                                          Poll.Stop()
+                                          Answer(F)
+                                          Exit For
+                                      End If
+                                  Next
+                              End Sub
+        Poll.Start()
+    End Sub
+
+    Public Sub OnShown(Of T As Form)(ByVal Answer As Action(Of T))
+        OnShown(Function(F) TypeOf F Is T, Sub(F) Answer(CType(F, T)))
+    End Sub
+
+    ''' <summary>
+    ''' Shows the main window as the licence dialog leaves it (no key) and returns it.
+    ''' </summary>
+    Public Function OpenMain() As frmMain
+        Dim Main As frmMain = frmMain.DefInstance
+        Main.Show()
+        Application.DoEvents()
+        Return Main
+    End Function
+
+    Public Sub CloseMain()
+        Dim Main As frmMain = frmMain.DefInstance
+        Main.Close()
+        Main.Dispose()
+    End Sub
+End Module
