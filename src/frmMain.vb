@@ -472,10 +472,12 @@ DISP_Error:
         Application.DoEvents()
         Drv = System.IO.Directory.GetLogicalDrives
 
+        ' Node paths are joined with the system's separator, so "/" and a drive letter both work.
+        T1.PathSeparator = System.IO.Path.DirectorySeparatorChar
         For D = 0 To UBound(Drv)
-            ' Drive roots come as "C:\", and only "C:" is kept as node text. This matches
-            ' GotoPath's two-character compare.
-            Add_Drive(Mid(Drv(D), 1, 2))
+            ' Drive roots come as "C:\" (or "/"), and the node text drops the separator: "C:" (or
+            ' ""). GotoPath matches it against the start of the path.
+            Add_Drive(Drv(D).TrimEnd("\"c, "/"c))
         Next
 
         Targetpath = ApriPath + "\Temp"
@@ -587,8 +589,7 @@ NoLoad:
         Dim sel As Boolean = L2.Items.Item(i).Selected
         L2.Items.Item(i).Selected = Not sel
         L2.Items.Item(i).Selected = sel
-        ' The next adjSize creates a new B.
-        B.Dispose()
+        ' B now belongs to im1, which may keep it as it is; the next adjSize creates a new B.
     End Sub
 
     ''' <summary>
@@ -604,7 +605,7 @@ NoLoad:
         Dim pn1 As New Pen(colts)
         Dim pn2 As New Pen(coltl)
         Dim pn3 As New Pen(colbs)
-        B = New Bitmap(PicWidth, PicHeight, System.Drawing.Imaging.PixelFormat.Format64bppPArgb)
+        B = New Bitmap(PicWidth, PicHeight, System.Drawing.Imaging.PixelFormat.Format32bppPArgb)
         Dim G As System.Drawing.Graphics = Graphics.FromImage(B)
         If Strech_Image Then
 
@@ -668,12 +669,13 @@ NoLoad:
         FastGo = True
         Try
             For i = 0 To T1.GetNodeCount(False) - 1
-                If Mid(path, 1, 2).ToLower = T1.Nodes.Item(i).Text.ToLower Then T1.SelectedNode = T1.Nodes.Item(i)
+                If path.ToLower.StartsWith(T1.Nodes.Item(i).Text.ToLower) Then T1.SelectedNode = T1.Nodes.Item(i)
             Next
-            Spls = Split(path, "\")
+            Spls = Split(path.Replace("/", "\"), "\")
             For i = 0 To Spls.Length - 1
                 ' FastGo drops before the last segment, so only the final folder is listed.
-                ' Spls(0) is the drive, e.g. "C:", which matches no child and is passed over.
+                ' Spls(0) is the drive, e.g. "C:" (or "" for "/"), which matches no child and is
+                ' passed over.
                 If i = Spls.Length - 1 Then FastGo = False
                 For j = 0 To T1.SelectedNode.GetNodeCount(False) - 1
                     If T1.SelectedNode.Nodes.Item(j).Text = Spls(i) Then
@@ -783,8 +785,8 @@ NoLoad:
     End Sub
 
     Private Sub T1_AfterExpand(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles T1.AfterExpand
-        ' getSubFolders appends names directly, so the trailing backslash is added here.
-        getSubFolders(e.Node.FullPath + "\", e.Node)
+        ' getSubFolders appends names directly, so the trailing separator is added here.
+        getSubFolders(e.Node.FullPath + T1.PathSeparator, e.Node)
     End Sub
     Private Sub Mente_cmd_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Mente_cmd.MouseLeave
 

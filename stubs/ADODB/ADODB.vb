@@ -94,15 +94,16 @@ Namespace ADODB
 
         Public Sub Open(ByVal Source As Object, Optional ByVal ActiveConnection As Object = Nothing, Optional ByVal CursorType As CursorTypeEnum = CursorTypeEnum.adOpenKeyset, Optional ByVal LockType As LockTypeEnum = LockTypeEnum.adLockOptimistic)
             Dim Sql As New SqliteCommand()
-            If TypeOf Source Is Command Then
-                Sql.Connection = Source.ActiveConnection.Sqlite
-                Sql.CommandText = Source.CommandText
-                For Each P As Parameter In Source.Parameters.List
+            Dim Cmd As Command = TryCast(Source, Command)
+            If Cmd IsNot Nothing Then
+                Sql.Connection = Cmd.ActiveConnection.Sqlite
+                Sql.CommandText = Cmd.CommandText
+                For Each P As Parameter In Cmd.Parameters.List
                     Sql.Parameters.Add(New SqliteParameter With {.Value = P.Value})
                 Next
             Else
-                Sql.Connection = ActiveConnection.Sqlite
-                Sql.CommandText = Source
+                Sql.Connection = CType(ActiveConnection, Connection).Sqlite
+                Sql.CommandText = CStr(Source)
             End If
             Rows.Clear()
             Position = 0
