@@ -223,7 +223,9 @@ Module ModApi
 
         Cmdlin = "-x -o -q --i " & ControlChars.Quote & FileName & ControlChars.Quote & " " & ControlChars.Quote & UNZIP_Path & ControlChars.Quote & " *.*"
 
-        ErrCode = Unzip(frmMain.DefInstance.Handle.ToInt32, Cmdlin, Nothing, 0)
+        ' No output is asked for (size 0); an empty buffer rather than Nothing, which Mono's
+        ' marshalling of a Declare's ByVal String cannot copy back.
+        ErrCode = Unzip(frmMain.DefInstance.Handle.ToInt32, Cmdlin, "", 0)
 
         ' Same as compression: the failure is only shown to the user and the caller carries on.
         If ErrCode <> 0 Then

@@ -211,15 +211,17 @@ Public Class frmMain
             .StartDir = "C:\"
             .UseNewUI = False
             .EditBox = False
-            UseDir = .BrowseForFolder(Me.Handle.ToInt32, m_sMessage, pBrowseDialogType, pFolderType)
-            If Len(UseDir) = 0 Then Exit Sub
+            ' UseDir changes only when a usable folder is chosen; cancel or Temp leave it as it was.
+            Dim Chosen As String = .BrowseForFolder(Me.Handle.ToInt32, m_sMessage, pBrowseDialogType, pFolderType)
+            If Len(Chosen) = 0 Then Exit Sub
             ' The final character is dropped before comparing with ApriPath & "\Temp", which has
-            ' no trailing backslash.
-            UseDir = Mid(UseDir, 1, Len(UseDir) - 1)
+            ' no trailing backslash; either separator may stand in the two.
+            Chosen = Mid(Chosen, 1, Len(Chosen) - 1)
             ' Temp is refused because its contents are deleted by LoadList and on quit.
-            If UseDir = ApriPath & "\Temp" Then
+            If Replace(Chosen, "/", "\") = Replace(ApriPath & "\Temp", "/", "\") Then
                 MessageBox.Show("このフォルダーは使用出来ません。")
             Else
+                UseDir = Chosen
                 MsgBox("指定フォルダ：" & UseDir)
                 Me.DefInstance.StatusBar.Panels.Item(0).Text = "　VB作成フォルダ　：　" & UseDir
                 InitVBS_cmd_MouseLeave(InitVBS_cmd, Nothing)

@@ -1,4 +1,6 @@
+Imports System.Reflection
 Imports System.Threading
+Imports Mono.Unix.Native
 
 ' Runs the program's forms on one long-lived UI thread, as the program itself would, and answers
 ' the modal windows it opens.
@@ -66,6 +68,48 @@ Public Module Ui
         Main.Show()
         Application.DoEvents()
         Return Main
+    End Function
+
+    ''' <summary>
+    ''' Raises a control's Click as a mouse click would (GradiantButton and ListView have no
+    ''' PerformClick).
+    ''' </summary>
+    Public Sub Click(ByVal Target As Control)
+        Invoke(Target, "OnClick", EventArgs.Empty)
+    End Sub
+
+    Public Sub Invoke(ByVal Target As Control, ByVal Method As String, ByVal e As EventArgs)
+        GetType(Control).GetMethod(Method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, {e})
+    End Sub
+
+    ''' <summary>
+    ''' The text of a message box (MsgBox, MessageBox.Show) as Mono's form holds it.
+    ''' </summary>
+    Public Function MessageText(ByVal Box As Form) As String
+        Return Box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Box)
+    End Function
+
+    Public Function IsMessageBox(ByVal F As Form) As Boolean
+        Return F.GetType().Name = "MessageBoxForm"
+    End Function
+
+    ''' <summary>
+    ''' What native code writes to standard error while Action runs.
+    ''' </summary>
+    Public Function StandardError(ByVal Action As Action) As String
+        Dim Log As String = Path.GetTempFileName()
+        Dim Saved As Integer = Syscall.dup(2)
+        Dim Fd As Integer = Syscall.open(Log, OpenFlags.O_WRONLY Or OpenFlags.O_TRUNC)
+        Syscall.dup2(Fd, 2)
+        Try
+            Action()
+        Finally
+            Syscall.dup2(Saved, 2)
+            Syscall.close(Fd)
+            Syscall.close(Saved)
+        End Try
+        StandardError = File.ReadAllText(Log)
+        File.Delete(Log)
     End Function
 
     Public Sub CloseMain()
