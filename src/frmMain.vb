@@ -848,7 +848,9 @@ NoLoad:
             Me.StatusBar.Panels(1).Text = UseLastDir
 
             fS = New System.IO.FileStream(L2.FocusedItem.SubItems.Item(4).Text, System.IO.FileMode.Open, System.IO.FileAccess.Read)
-            .Picture1.Image = Image.FromStream(fS)
+            ' A copy of the decoded image: under Mono an AutoSize PictureBox draws nothing of a JPEG
+            ' read straight from a stream.
+            .Picture1.Image = New Bitmap(Image.FromStream(fS))
             fS.Close()
 
             .ShowDialog()
