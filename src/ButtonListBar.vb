@@ -7,17 +7,9 @@ Public Class ButtonListBar
 
     Public Event ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs)
 
-    Private m_ButtonWidth As Integer = 120
     Private ReadOnly m_Items As New ButtonListBarItemCollection(Me)
 
-    Public Property ButtonWidth() As Integer
-        Get
-            Return m_ButtonWidth
-        End Get
-        Set(ByVal Value As Integer)
-            m_ButtonWidth = Value
-        End Set
-    End Property
+    Public Property ButtonWidth() As Integer = 120
 
     Public Property ImageList() As ImageList
 
@@ -34,7 +26,7 @@ Public Class ButtonListBar
         Btn.ImageIndex = Item.ImageIndex
         Btn.TextImageRelation = TextImageRelation.ImageAboveText
         Btn.FlatStyle = FlatStyle.Flat
-        Btn.Size = New Size(m_ButtonWidth, 56)
+        Btn.Size = New Size(ButtonWidth, 56)
         Btn.Location = New Point(0, (m_Items.Count - 1) * Btn.Height + AutoScrollPosition.Y)
         AddHandler Btn.Click, Sub() RaiseEvent ItemClick(Me, New ItemClickEventArgs(Item))
         Controls.Add(Btn)

@@ -12,41 +12,31 @@ Public Class CategoryTests
             Db.Add("a.jpg", "Butn", "a.vbp", "1", "A", Catalogue.Zip("TempFig.jpg", Catalogue.Jpeg(60, 120)), Nothing)
             Db.Add("c.jpg", "Butn", "c.vbp", "3", "C", Catalogue.Zip("TempFig.jpg", Catalogue.Jpeg(300, 300)), Nothing)
             Db.Add("m.jpg", "Menu", "m.vbp", "1", "M", Catalogue.Zip("TempFig.jpg", Catalogue.Jpeg(50, 50)), Nothing)
-            Ui.Run(Sub()
-                       Dim Main As frmMain = Ui.OpenMain()
-                       Try
-                           Db.Use()
-                           Main.Button2.PerformClick()
-                           ClickItem(Main.ButtonListBar2, "コマンドボタン類")
-                           Assert.True(Ui.WaitFor(Function() Main.L2.Items.Count = 3 AndAlso
-                                                      Main.L2.Items.Cast(Of ListViewItem).All(Function(I) I.ImageIndex >= 0)))
-                           Assert.Equal({"a.jpg", "b.jpg", "c.jpg"}, Main.L2.Items.Cast(Of ListViewItem).Select(Function(I) I.Text).ToArray())
-                           Assert.Equal(3, Main.im1.Images.Count)
-                           Assert.Equal("コマンドボタン類を選択しました。", Main.StatusBar.Panels(0).Text)
-                           Assert.Equal("　検索数　：　3", Main.StatusBar.Panels(2).Text)
-                       Finally
-                           Ui.CloseMain()
-                       End Try
-                   End Sub)
+            Ui.WithMain(Sub(Main)
+                            Db.Use()
+                            Main.Button2.PerformClick()
+                            ClickItem(Main.ButtonListBar2, "コマンドボタン類")
+                            Assert.True(Ui.WaitFor(Function() Main.L2.Items.Count = 3 AndAlso
+                                                       Main.L2.Items.Cast(Of ListViewItem).All(Function(I) I.ImageIndex >= 0)))
+                            Assert.Equal({"a.jpg", "b.jpg", "c.jpg"}, Main.L2.Items.Cast(Of ListViewItem).Select(Function(I) I.Text).ToArray())
+                            Assert.Equal(3, Main.im1.Images.Count)
+                            Assert.Equal("コマンドボタン類を選択しました。", Main.StatusBar.Panels(0).Text)
+                            Assert.Equal("　検索数　：　3", Main.StatusBar.Panels(2).Text)
+                        End Sub)
         End Using
     End Sub
 
     <Fact>
     Public Sub ACategoryWithoutRows_ShowsTheMessageAndListsNothing()
         Dim Shown As String = ""
-        Ui.Run(Sub()
-                   Dim Main As frmMain = Ui.OpenMain()
-                   Try
-                       Ui.OnShown(Of frmMensaje)(Sub(Box)
-                                                     Shown = Box.lblTitle.Text
-                                                     Box.Close()
-                                                 End Sub)
-                       ClickItem(Main.barMain, "フォーム枠類")
-                       Assert.Equal("登録されているデータが有りません", Shown)
-                       Assert.Equal(0, Main.L2.Items.Count)
-                   Finally
-                       Ui.CloseMain()
-                   End Try
-               End Sub)
+        Ui.WithMain(Sub(Main)
+                        Ui.OnShown(Of frmMensaje)(Sub(Box)
+                                                      Shown = Box.lblTitle.Text
+                                                      Box.Close()
+                                                  End Sub)
+                        ClickItem(Main.barMain, "フォーム枠類")
+                        Assert.Equal("登録されているデータが有りません", Shown)
+                        Assert.Equal(0, Main.L2.Items.Count)
+                    End Sub)
     End Sub
 End Class

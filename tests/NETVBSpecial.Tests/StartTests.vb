@@ -51,23 +51,18 @@ Public Class StartTests
 
     <Fact>
     Public Sub MenuSet_FillsTheFiveBarsInOrderWithImageList00()
-        Ui.Run(Sub()
-                   Dim Main As frmMain = Ui.OpenMain()
-                   Try
-                       Assert.Equal(41, Main.ImageList00.Images.Count)
-                       Assert.Equal({"メニュー類", "コマンドボタン類", "フレーム類", "パネル類", "プログレスバー類"},
-                                    Main.ButtonListBar2.Items.ConvertAll(Function(I) I.Text).ToArray())
-                       Assert.Equal({"フォーム枠類"}, Main.barMain.Items.ConvertAll(Function(I) I.Text).ToArray())
-                       Assert.Equal(4, Main.ButtonListBar3.Items.Count)
-                       Assert.Equal(2, Main.ButtonListBar4.Items.Count)
-                       Assert.Equal("開発用雛型", Main.ButtonListBar5.Items(0).Text)
-                       Dim Second As Button = Main.ButtonListBar2.Controls(1)
-                       Assert.Equal("コマンドボタン類", Second.Text)
-                       Assert.Same(Main.ImageList00, Second.ImageList)
-                       Assert.Equal(2, Second.ImageIndex)
-                   Finally
-                       Ui.CloseMain()
-                   End Try
-               End Sub)
+        Ui.WithMain(Sub(Main)
+                        Assert.Equal(41, Main.ImageList00.Images.Count)
+                        Assert.Equal({"メニュー類", "コマンドボタン類", "フレーム類", "パネル類", "プログレスバー類"},
+                                     Main.ButtonListBar2.Items.ConvertAll(Function(I) I.Text).ToArray())
+                        Assert.Equal({"フォーム枠類"}, Main.barMain.Items.ConvertAll(Function(I) I.Text).ToArray())
+                        Assert.Equal(4, Main.ButtonListBar3.Items.Count)
+                        Assert.Equal(2, Main.ButtonListBar4.Items.Count)
+                        Assert.Equal("開発用雛型", Main.ButtonListBar5.Items(0).Text)
+                        Dim Second As Button = Main.ButtonListBar2.Controls(1)
+                        Assert.Equal("コマンドボタン類", Second.Text)
+                        Assert.Same(Main.ImageList00, Second.ImageList)
+                        Assert.Equal(2, Second.ImageIndex)
+                    End Sub)
     End Sub
 End Class

@@ -61,14 +61,22 @@ Public Module Ui
     End Sub
 
     ''' <summary>
-    ''' Shows the main window as the licence dialog leaves it (no key) and returns it.
+    ''' Runs Action on the UI thread with the main window shown as the licence dialog leaves it
+    ''' (no key), and closes the window after.
     ''' </summary>
-    Public Function OpenMain() As frmMain
-        Dim Main As frmMain = frmMain.DefInstance
-        Main.Show()
-        Application.DoEvents()
-        Return Main
-    End Function
+    Public Sub WithMain(ByVal Action As Action(Of frmMain))
+        Run(Sub()
+                Dim Main As frmMain = frmMain.DefInstance
+                Main.Show()
+                Application.DoEvents()
+                Try
+                    Action(Main)
+                Finally
+                    Main.Close()
+                    Main.Dispose()
+                End Try
+            End Sub)
+    End Sub
 
     ''' <summary>
     ''' Raises a control's Click as a mouse click would (GradiantButton and ListView have no
@@ -111,10 +119,4 @@ Public Module Ui
         StandardError = File.ReadAllText(Log)
         File.Delete(Log)
     End Function
-
-    Public Sub CloseMain()
-        Dim Main As frmMain = frmMain.DefInstance
-        Main.Close()
-        Main.Dispose()
-    End Sub
 End Module

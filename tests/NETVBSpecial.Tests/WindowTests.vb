@@ -2,43 +2,33 @@ Public Class WindowTests
     <Fact>
     Public Sub Help_OpensTheHelpWindowModallyAndItsButtonClosesIt()
         Dim Help As frmAlert = Nothing, WasModal As Boolean
-        Ui.Run(Sub()
-                   Dim Main As frmMain = Ui.OpenMain()
-                   Try
-                       Ui.OnShown(Of frmAlert)(Sub(Alert)
-                                                   Help = Alert
-                                                   WasModal = Alert.Modal
-                                                   Ui.Click(Alert.cmdCommand)
-                                               End Sub)
-                       Ui.Click(Main.Help_cmd)
-                   Finally
-                       Ui.CloseMain()
-                   End Try
-               End Sub)
+        Ui.WithMain(Sub(Main)
+                        Ui.OnShown(Of frmAlert)(Sub(Alert)
+                                                    Help = Alert
+                                                    WasModal = Alert.Modal
+                                                    Ui.Click(Alert.cmdCommand)
+                                                End Sub)
+                        Ui.Click(Main.Help_cmd)
+                    End Sub)
         Assert.True(WasModal)
         Assert.False(Help.Visible)
     End Sub
 
     <Fact>
     Public Sub SidebarHeaders_EachOpenItsOwnListUnderTheHeadersAbove()
-        Ui.Run(Sub()
-                   Dim Main As frmMain = Ui.OpenMain()
-                   Try
-                       Dim Tops = Function() {Main.Panel2.Top, Main.Panel3.Top, Main.Panel4.Top, Main.Panel5.Top}
-                       Main.Button3.PerformClick()
-                       Assert.Equal({23, 47, 592, 616}, Tops())
-                       Main.Button5.PerformClick()
-                       Assert.Equal({23, 47, 71, 95}, Tops())
-                       Main.Button2.PerformClick()
-                       Assert.Equal({23, 568, 592, 616}, Tops())
-                       Main.Button4.PerformClick()
-                       Assert.Equal({23, 47, 71, 616}, Tops())
-                       Main.Button1.PerformClick()
-                       Assert.Equal({544, 568, 592, 616}, Tops())
-                   Finally
-                       Ui.CloseMain()
-                   End Try
-               End Sub)
+        Ui.WithMain(Sub(Main)
+                        Dim Tops = Function() {Main.Panel2.Top, Main.Panel3.Top, Main.Panel4.Top, Main.Panel5.Top}
+                        Main.Button3.PerformClick()
+                        Assert.Equal({23, 47, 592, 616}, Tops())
+                        Main.Button5.PerformClick()
+                        Assert.Equal({23, 47, 71, 95}, Tops())
+                        Main.Button2.PerformClick()
+                        Assert.Equal({23, 568, 592, 616}, Tops())
+                        Main.Button4.PerformClick()
+                        Assert.Equal({23, 47, 71, 616}, Tops())
+                        Main.Button1.PerformClick()
+                        Assert.Equal({544, 568, 592, 616}, Tops())
+                    End Sub)
     End Sub
 
     <Fact>
@@ -96,15 +86,10 @@ Public Class WindowTests
 
     <Fact>
     Public Sub DraggingTheWindowOrItsFrame_HandsTheMoveToTheWindowManager()
-        Ui.Run(Sub()
-                   Dim Main As frmMain = Ui.OpenMain()
-                   Try
-                       Dim Move As New MouseEventArgs(MouseButtons.Left, 0, 10, 10, 0)
-                       Ui.Invoke(Main, "OnMouseMove", Move)
-                       Ui.Invoke(Main.Theme, "OnMouseMove", Move)
-                   Finally
-                       Ui.CloseMain()
-                   End Try
-               End Sub)
+        Ui.WithMain(Sub(Main)
+                        Dim Move As New MouseEventArgs(MouseButtons.Left, 0, 10, 10, 0)
+                        Ui.Invoke(Main, "OnMouseMove", Move)
+                        Ui.Invoke(Main.Theme, "OnMouseMove", Move)
+                    End Sub)
     End Sub
 End Class
