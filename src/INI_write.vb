@@ -59,7 +59,7 @@ Module INI_write
 
 	' API function declarations
 	Declare Function SHGetFileInfo Lib "shell32.dll"  Alias "SHGetFileInfoA"(ByVal pszPath As String,ByVal dwFileAttributes As Integer,ByRef psfi As SHFILEINFO,ByVal cbFileInfo As Integer,ByVal uFlags As Integer) As Integer
-	Declare Function GetKeyState Lib "user32" (ByVal nVirtKey As Long) As Integer
+	Declare Function GetKeyState Lib "user32" (ByVal nVirtKey As Integer) As Integer
 	Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As Integer) As Integer
 	Declare Function SendMessage Lib "user32"  Alias "SendMessageA"(ByVal hWnd As IntPtr,ByVal wMsg As Integer,ByVal wParam As Integer,ByVal lParam As Integer) As Integer
 
@@ -281,9 +281,9 @@ err:
         AddHandler pic.MouseUp, AddressOf Mup
     End Sub
     Private Sub Mdown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
-        ' Virtual key 16 is Shift. A picture that fits, or Shift held down, starts a zoom frame
-        ' instead of a drag.
-        If Not isBigger(sender, ownerPnl, False) Or GetKeyState(16) > 50 Then
+        ' Virtual key 16 is Shift; its state is negative (high bit set) while it is down. A picture
+        ' that fits, or Shift held down, starts a zoom frame instead of a drag.
+        If Not isBigger(sender, ownerPnl, False) Or GetKeyState(16) < 0 Then
             Zooming = True
             Set_Cur(sender, "Zoom.cur")
             Zlx = e.X
@@ -303,6 +303,8 @@ err:
 
             Dim R As New Rectangle
             R = GetR(e)
+            ' The zoom frame ends with the button, so the next press can drag again.
+            Zooming = False
         Else
             If isBigger(sender, ownerPnl, False) Then Set_Cur(sender, "h.cur") Else sender.Cursor = Cursors.Default
             Down = False
@@ -347,6 +349,7 @@ err:
             P.DashStyle = Drawing2D.DashStyle.DashDot
             Graphics.DrawRectangle(P, R)
             Graphics.Dispose()
+            P.Dispose()
         Else
             If Down = True Then
                 ' E.g. Left -100, grab at 30 and mouse at 50 move the picture to -80.

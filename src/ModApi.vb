@@ -54,10 +54,11 @@ Module ModApi
         ' Scans back from the last character to the last backslash. The dot test runs after each
         ' step, so the first dot found is the last dot in the name, and Ssp becomes the extension
         ' length with its dot. Example: "C:\Temp\TempFig.jpg" stops at i = 11 with Ssp = 4, giving
-        ' "C:\Temp\", "TempFig.jpg" and "TempFig".
-        Do While Mid(FileName, Len(FileName) - i, 1) <> "\" Or Len(FileName) <= i
+        ' "C:\Temp\", "TempFig.jpg" and "TempFig". A name with no backslash is scanned to its first
+        ' character, giving "" and the whole name.
+        Do While Len(FileName) > i AndAlso Mid(FileName, Len(FileName) - i, 1) <> "\"
             i = i + 1
-            If Mid(FileName, Len(FileName) - i, 1) = "." And Ssp = 0 Then
+            If Len(FileName) > i AndAlso Mid(FileName, Len(FileName) - i, 1) = "." And Ssp = 0 Then
                 Ssp = i + 1
             End If
         Loop

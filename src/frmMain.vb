@@ -244,6 +244,8 @@ Public Class frmMain
     End Sub
 
     Private Sub frmMain_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
+        ' Only a move with the left button down drags the window.
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         ' WM_NCLBUTTONDOWN (&HA1) with HTCAPTION (2) makes Windows treat the press as a drag of
         ' the title bar, so the borderless form can be moved from its client area. ReleaseCapture
@@ -272,7 +274,7 @@ Public Class frmMain
         Dim M_Stats As Integer
         Cursor.Current = Cursors.WaitCursor
         GetSource(M_Stats)
-        ' GetSource sets M_Stats to 1 only when no row matches.
+        ' GetSource sets M_Stats to 1 when no row matches or the lookup fails.
         If M_Stats = 0 Then
             Source_Data_UNZIP()
         End If
@@ -358,9 +360,8 @@ Public Class frmMain
 
 DISP_Error:
         MsgBox("Error #" & Err.Number & vbCrLf & Err.Description, , "Load Image Error")
-        ' Resume Next continues after the failing statement, so the remaining steps run and Stats
-        ' can still end up 0.
-        Resume Next
+        ' Stats 1 keeps the caller from unpacking an archive that this call did not write.
+        Stats = 1
     End Sub
     Private Sub Help_cmd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Help_cmd.Click
         With frmAlert.DefInstance()
@@ -462,7 +463,7 @@ DISP_Error:
 
         Loop
 
-        ' MaxCnt later sizes Loaded in getFiles.
+        ' MaxCnt keeps the number of rows unpacked.
         MaxCnt = LoadCnt
 
         RS.Close()
@@ -476,6 +477,8 @@ DISP_Error:
 
         ' Node paths are joined with the system's separator, so "/" and a drive letter both work.
         T1.PathSeparator = System.IO.Path.DirectorySeparatorChar
+        ' The drive nodes are made anew for each category, not added beside the last ones.
+        T1.Nodes.Clear()
         For D = 0 To UBound(Drv)
             ' Drive roots come as "C:\" (or "/"), and the node text drops the separator: "C:" (or
             ' ""). GotoPath matches it against the start of the path.
@@ -536,10 +539,11 @@ NoLoad:
             File = Dir()
         End While
         Dim i As Integer = MaxCnt
-        ' ReDim clears every flag; indexes 0 to MaxCnt exist.
-        ReDim Loaded(MaxCnt)
+        ' ReDim clears every flag; there is one for each file listed, whatever the row count.
+        ReDim Loaded(L2.Items.Count)
 NoLoad:
-        L2.Items(0).Focused = True
+        ' A folder with no files lists nothing to focus.
+        If L2.Items.Count > 0 Then L2.Items(0).Focused = True
     End Sub
 
     Public Sub Add_Drive(ByVal Path As String)
@@ -659,6 +663,7 @@ NoLoad:
             Application.DoEvents()
         End If
         G.Dispose()
+        pn0.Dispose() : pn1.Dispose() : pn2.Dispose() : pn3.Dispose()
     End Sub
 
     Public Sub GotoPath(ByVal path As String)
@@ -731,11 +736,11 @@ NoLoad:
         End Try
 
 
-        ' lastpath and index keep their values between ticks, and index restarts at 0 when GPath
-        ' changes.
+        ' lastpath keeps its value between ticks. index starts at 0 on every tick, so a list made
+        ' anew for the same GPath (another category in Temp) is gone through from its start.
         Static lastpath As String
         If Not Searching Then
-            Static index As Integer = 0
+            Dim index As Integer = 0
             Try
                 If Not lastpath = GPath And Not Searching Then
                     index = 0
@@ -837,8 +842,14 @@ NoLoad:
             Dim fS As System.IO.FileStream
 
             fS = New System.IO.FileStream(L2.FocusedItem.SubItems.Item(4).Text, System.IO.FileMode.Open, System.IO.FileAccess.Read)
-            frmPreview.DefInstance.Picture1.Image = Image.FromStream(fS)
-            fS.Close()
+            ' A file that is not an image has no thumbnail (GetThumb passes over it) and no preview.
+            Try
+                frmPreview.DefInstance.Picture1.Image = Image.FromStream(fS)
+            Catch
+                Exit Sub
+            Finally
+                fS.Close()
+            End Try
 
             frmPreview.DefInstance.Picture1.Refresh()
             ' GetSource looks up this path when the sample is attached.
@@ -859,6 +870,7 @@ NoLoad:
 
 
     Private Sub Theme_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Theme.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         SendMessage(Me.Handle.ToInt32, &HA1, 2, 0)
     End Sub

@@ -72,7 +72,8 @@ Friend Class frmPreview
     Private Sub frmPreview_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
         Me.Close()
         Me.Dispose()
-        frmPreview.DefInstance.Close()
-        frmPreview.DefInstance.Dispose()
+        ' The field, not DefInstance, which would make a new form only to close it.
+        m_vb6FormDefInstance.Close()
+        m_vb6FormDefInstance.Dispose()
     End Sub
 End Class

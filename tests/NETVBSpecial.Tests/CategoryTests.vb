@@ -22,6 +22,34 @@ Public Class CategoryTests
                             Assert.Equal(3, Main.im1.Images.Count)
                             Assert.Equal("コマンドボタン類を選択しました。", Main.StatusBar.Panels(0).Text)
                             Assert.Equal("　検索数　：　3", Main.StatusBar.Panels(2).Text)
+                            ' The same category again: Temp is listed anew, the thumbnails end, the drives stay one set.
+                            ClickItem(Main.ButtonListBar2, "コマンドボタン類")
+                            Assert.True(Ui.WaitFor(Function() Not Main.Timer2.Enabled AndAlso Main.L2.Items.Count = 3 AndAlso
+                                                       Main.L2.Items.Cast(Of ListViewItem).All(Function(I) I.ImageIndex >= 0)))
+                            Assert.Equal(Directory.GetLogicalDrives().Length, Main.T1.Nodes.Count)
+                        End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AFolderWithMoreFilesThanRowsOrNone_IsListedWhole()
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Folder & "/empty")
+        For Each Name As String In {"x.jpg", "y.jpg", "z.jpg"}
+            File.WriteAllBytes(Folder & "/" & Name, Catalogue.Jpeg(40, 40))
+        Next
+        Using Db As New Catalogue
+            Db.Add("one.jpg", "Butn", "o.vbp", "1", "O", Catalogue.Zip("TempFig.jpg", Catalogue.Jpeg(50, 50)), Nothing)
+            Ui.WithMain(Sub(Main)
+                            Db.Use()
+                            ClickItem(Main.ButtonListBar2, "コマンドボタン類")
+                            Assert.True(Ui.WaitFor(Function() Main.L2.Items.Count = 1 AndAlso Main.L2.Items(0).ImageIndex >= 0))
+                            Main.GotoPath(Folder)
+                            Assert.True(Ui.WaitFor(Function() Main.L2.Items.Count = 3 AndAlso
+                                                       Main.L2.Items.Cast(Of ListViewItem).All(Function(I) I.ImageIndex >= 0)))
+                            Main.ClearAll()
+                            Main.getFiles(Folder & "/empty")
+                            Assert.Equal(0, Main.L2.Items.Count)
                         End Sub)
         End Using
     End Sub

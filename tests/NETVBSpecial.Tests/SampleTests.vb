@@ -29,12 +29,13 @@ Public Class SampleTests
     Public Sub ClickingAThumbnail_PreviewsItsImageAtItsSize()
         Using Db As New Catalogue
             Db.Add("p.jpg", "Butn", "P.vbp", "1", "P", Catalogue.Zip("TempFig.jpg", Catalogue.Jpeg(120, 80)), Nothing)
+            Db.Add("q.jpg", "Butn", "Q.vbp", "2", "Q", Catalogue.Zip("TempFig.jpg", New Byte() {81}), Nothing)
             Dim ImageSize As Size, Title As String = "", FormWidth As Integer, BoxWidth As Integer
             Ui.WithMain(Sub(Main)
                             Db.Use()
                             Main.ButtonListBar2.Controls(1).Select()
                             CType(Main.ButtonListBar2.Controls(1), Button).PerformClick()
-                            Assert.True(Ui.WaitFor(Function() Main.L2.Items.Count = 1))
+                            Assert.True(Ui.WaitFor(Function() Main.L2.Items.Count = 2))
                             Main.L2.Items(0).Focused = True
                             Ui.OnShown(Of frmPreview)(Sub(Preview)
                                                           ImageSize = Preview.Picture1.Image.Size
@@ -46,6 +47,10 @@ Public Class SampleTests
                             Ui.Click(Main.L2)
                             Assert.EndsWith("p.jpg", UseLastDir)
                             Assert.Equal(UseLastDir, Main.StatusBar.Panels(1).Text)
+                            ' A file that is not an image gives no preview and changes nothing.
+                            Main.L2.Items(1).Focused = True
+                            Ui.Click(Main.L2)
+                            Assert.EndsWith("p.jpg", UseLastDir)
                         End Sub)
             Assert.Equal(New Size(120, 80), ImageSize)
             Assert.Equal("実際の画面イメージ", Title)
@@ -119,6 +124,15 @@ Public Class SampleTests
         Assert.Equal({"A.vbp", "Form1.frm", "SUB001"}, Directory.GetFileSystemEntries(Target & "/SampleA").Select(AddressOf Path.GetFileName).OrderBy(Function(N) N).ToArray())
         Assert.Equal({"B.vbp", "Form2.frm"}, Directory.GetFileSystemEntries(Target & "/SampleA/SUB001").Select(AddressOf Path.GetFileName).OrderBy(Function(N) N).ToArray())
         Assert.True(Shown)
+    End Sub
+
+    <Fact>
+    Public Sub SplittingAPath_GivesItsFolderFileAndName()
+        Dim MakeDir As String = "", MakeFile As String = ""
+        Assert.Equal("C:\Temp\", GetDirectoryMemberSplit("C:\Temp\TempFig.jpg", MakeDir, MakeFile))
+        Assert.Equal({"TempFig", "TempFig.jpg"}, {MakeDir, MakeFile})
+        Assert.Equal("", GetDirectoryMemberSplit("VB6.zip", MakeDir, MakeFile))
+        Assert.Equal({"VB6", "VB6.zip"}, {MakeDir, MakeFile})
     End Sub
 
     <Fact>
