@@ -172,6 +172,7 @@ Public Class GradiantButton
           _Text, textFont, brsText, _
           Convert.ToInt32(Me.Width / 2) - Convert.ToInt32(TextSize.Width / 2), _
           Convert.ToInt32(Me.Height / 2) - Convert.ToInt32(TextSize.Height / 2))
+        brsFill_Hover.Dispose() : brsFill.Dispose() : brsText.Dispose()
 
     End Sub
 

@@ -301,6 +301,7 @@ Public Class MyButton
                 End If
 
         End Select
+        gradientBrush.Dispose() : upgraphicsBrush.Dispose() : leavegraphicsBrush.Dispose() : fontBrush.Dispose() : downgraphicsBrush.Dispose() : stringFormat.Dispose()
 
     End Sub
     Protected Overrides Sub OnMouseEnter(ByVal e As System.EventArgs)

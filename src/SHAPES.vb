@@ -136,6 +136,7 @@ Imports System.Drawing.Font
             Dim mypoint() As Point = {pt1, pt2, pt3, pt4, pt5, pt6}
             g.AddPolygon(mypoint)
             Me.Region = New Region(g)
+            g.Dispose()
         Catch ex As Exception
 
         End Try
@@ -148,6 +149,7 @@ Imports System.Drawing.Font
 
             g.AddEllipse(bounds)
             Me.Region = New Region(g)
+            g.Dispose()
         Catch ex As Exception
 
         End Try
@@ -164,6 +166,7 @@ Imports System.Drawing.Font
             Dim mypoint() As Point = {pt1, pt2, pt3}
             g.AddPolygon(mypoint)
             Me.Region = New Region(g)
+            g.Dispose()
         Catch ex As Exception
 
         End Try
@@ -176,6 +179,7 @@ Imports System.Drawing.Font
             g.AddRectangle(bounds)
 
             Me.Region = New Region(g)
+            g.Dispose()
         Catch ex As Exception
 
         End Try
@@ -188,14 +192,18 @@ Imports System.Drawing.Font
                 Case Is = Style_Value.Solid
                     Dim b As SolidBrush = New SolidBrush(BackColor)
                     e.Graphics.FillRegion(b, Region)
+                    b.Dispose()
                 Case Is = Style_Value.Gradient
                     Dim g As Rectangle = New Rectangle(0, 0, Width, Height)
                     Dim b As LinearGradientBrush = New LinearGradientBrush(g, m_gColor1, m_gcolor2, m_gmode)
                     e.Graphics.FillRegion(b, Region)
+                    b.Dispose()
             End Select
         Catch ex As Exception
 
         End Try
+        ' Raises Paint for the control's users.
+        MyBase.OnPaint(e)
     End Sub
 
     Private Sub checkStyle()
@@ -238,6 +246,7 @@ Imports System.Drawing.Font
             Dim b As LinearGradientBrush = New LinearGradientBrush(g, m_gColor1, m_gcolor2, m_gmode)
             Dim myg As Graphics = Me.CreateGraphics
             myg.FillRegion(b, Region)
+            myg.Dispose() : b.Dispose()
         Catch ex As Exception
 
         End Try
@@ -250,6 +259,7 @@ Imports System.Drawing.Font
             Dim myg As Graphics = CreateGraphics
 
             myg.FillRegion(b, Region)
+            myg.Dispose() : b.Dispose()
         Catch ex As Exception
 
         End Try

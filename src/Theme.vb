@@ -283,11 +283,11 @@ Public Class Theme
         CombineRgn(rgn1, rgn1, rgn2, 2)
         DeleteObject(rgn2)
 
-        ' Turns the hover timer on. Until this call or a button release, no hover images are
-        ' shown.
-        SetWindowRgn(Me.Handle.ToInt32, rgn1, True)
+        ' The shape goes to the form it was measured from. Once set, the region belongs to the
+        ' system, so it is freed here only when SetWindowRgn fails. Turns the hover timer on;
+        ' until this call or a button release, no hover images are shown.
+        If SetWindowRgn(hWnd.Handle.ToInt32, rgn1, True) = 0 Then DeleteObject(rgn1)
         TimerTheme.Enabled = True
-        DeleteObject(rgn1)
     End Sub
 
 
@@ -398,8 +398,14 @@ Public Class Theme
         End If
     End Sub
 
+    ''' <summary>
+    ''' Waits Interval seconds while messages (and the hover timer) go on.
+    ''' </summary>
     Public Sub Timeout(ByRef Interval As Single)
-        TimerTheme.Enabled = False
+        Dim Until As Date = Now.AddSeconds(Interval)
+        Do While Now < Until
+            Application.DoEvents()
+        Loop
     End Sub
 
     Private Sub TimerTheme_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerTheme.Tick

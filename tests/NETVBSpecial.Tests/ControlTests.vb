@@ -62,7 +62,10 @@ Public Class ControlTests
                    Shape.Shape = SHAPES.Shape_Value.Rectangle
                    Assert.True(Inside(1, 1) And Inside(98, 98))
                    Shape.BackColor = Color.Lime
+                   Dim Raised As Boolean
+                   AddHandler Shape.Paint, Sub() Raised = True
                    Assert.Equal(Color.Lime.ToArgb(), Painted(Shape).GetPixel(50, 50).ToArgb())
+                   Assert.True(Raised)
                    Shape.Gradient_Color_1 = Color.Red
                    Shape.Gradient_Color_2 = Color.Blue
                    Shape.Gradient_Mode = LinearGradientMode.Horizontal

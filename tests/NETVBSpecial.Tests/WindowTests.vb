@@ -47,6 +47,7 @@ Public Class WindowTests
                    Frame.MinButton = True
                    Ui.Invoke(Frame.PictureBox3, "OnMouseUp", Release)
                    Assert.Equal(FormWindowState.Minimized, Host.WindowState)
+                   Assert.True(Frame.TimerTheme.Enabled)
                    Frame.MaxButton = False
                    Assert.Same(Frame.PictureBox54.Image, Frame.PictureBox1.Image)
                End Sub)
