@@ -120,7 +120,7 @@ Public Class frmMain
         End If
         ' The Temp folder under this path receives every unpacked file, and LoadList and
         ' Quit_cmd_Click delete its contents.
-        ApriPath = Me.GetSpecialFolder(21)
+        ApriPath = Me.GetSpecialFolder(CSIDL_TEMPLATES)
         DB_Path = "ImageDB.mdb"
         'メンテナンス・テンポラリー作成
         ThisPath = ApriPath & "\Temp"
@@ -247,10 +247,10 @@ Public Class frmMain
         ' Only a move with the left button down drags the window.
         If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
-        ' WM_NCLBUTTONDOWN (&HA1) with HTCAPTION (2) makes Windows treat the press as a drag of
-        ' the title bar, so the borderless form can be moved from its client area. ReleaseCapture
-        ' must come first so the form does not keep the mouse.
-        SendMessage(Me.Handle.ToInt32, &HA1, 2, 0)
+        ' WM_NCLBUTTONDOWN with HTCAPTION makes Windows treat the press as a drag of the title
+        ' bar, so the borderless form can be moved from its client area. ReleaseCapture must
+        ' come first so the form does not keep the mouse.
+        SendMessage(Me.Handle.ToInt32, WM_NCLBUTTONDOWN, HTCAPTION, 0)
     End Sub
     Private Sub Mente_cmd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Mente_cmd.Click
 
@@ -259,12 +259,11 @@ Public Class frmMain
     Private Sub VBS_Run_cmd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VBS_Run_cmd.Click
         Dim FilesName As String
         Cursor.Current = Cursors.WaitCursor
-        ' GetVBP_Name is set by GetSource. Style 1 shows the window normally, and ApriPath is the
-        ' working folder.
+        ' GetVBP_Name is set by GetSource, and ApriPath is the working folder.
         FilesName = SubPath & "\" & GetVBP_Name
         If GetVBP_Name <> "" Then
 
-            ShellExecute(Me.Handle.ToInt32, "Open", FilesName, "", ApriPath, 1)
+            ShellExecute(Me.Handle.ToInt32, "Open", FilesName, "", ApriPath, SW_SHOWNORMAL)
             VBS_Run_cmd_MouseLeave(VBS_Run_cmd, Nothing)
         End If
         Cursor.Current = Cursors.Default
@@ -417,9 +416,8 @@ DISP_Error:
         ' Get_Type is set only from fixed literals in the ItemClick handlers.
         CmdStr = "Select * from imagenet where category ='" & Get_Type & "' order by Memo2"
 
-        ' 1 and 3 are adOpenKeyset and adLockOptimistic. A keyset cursor reports a real
-        ' RecordCount, which PB1 uses as its maximum.
-        RS.Open(CmdStr, CNT, 1, 3)
+        ' A keyset cursor reports a real RecordCount, which PB1 uses as its maximum.
+        RS.Open(CmdStr, CNT, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
         If RS.EOF Then
             CNT.Close()
@@ -872,7 +870,7 @@ NoLoad:
     Private Sub Theme_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Theme.MouseMove
         If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
-        SendMessage(Me.Handle.ToInt32, &HA1, 2, 0)
+        SendMessage(Me.Handle.ToInt32, WM_NCLBUTTONDOWN, HTCAPTION, 0)
     End Sub
 
     Private Sub barMain_ItemClick(ByVal sender As Object, ByVal eventArgs As ItemClickEventArgs) Handles barMain.ItemClick
