@@ -176,26 +176,26 @@ Public Class MyButton
 
             Case Is = ContentAlignment.BottomCenter
                 X = Convert.ToInt32(Me.Width / 2) - CType(stringSize.Width / 2, Int32)
-                Y = Convert.ToInt32(Me.Height) - CType(stringSize.Height, Int32) - 2
+                Y = Me.Height - CType(stringSize.Height, Int32) - 2
 
             Case Is = ContentAlignment.BottomLeft
-                X = Convert.ToInt32(1)
-                Y = Convert.ToInt32(Me.Height) - CType(stringSize.Height, Int32) - 2
+                X = 1
+                Y = Me.Height - CType(stringSize.Height, Int32) - 2
 
             Case Is = ContentAlignment.BottomRight
-                X = Convert.ToInt32(Me.Width) - CType(stringSize.Width, Int32)
-                Y = Convert.ToInt32(Me.Height) - CType(stringSize.Height, Int32) - 2
+                X = Me.Width - CType(stringSize.Width, Int32)
+                Y = Me.Height - CType(stringSize.Height, Int32) - 2
 
             Case Is = ContentAlignment.MiddleCenter
                 X = Convert.ToInt32(Me.Width / 2) - CType(stringSize.Width / 2, Int32)
                 Y = Convert.ToInt32(Me.Height / 2) - CType(stringSize.Height / 2, Int32)
 
             Case Is = ContentAlignment.MiddleLeft
-                X = Convert.ToInt32(1)
+                X = 1
                 Y = Convert.ToInt32(Me.Height / 2) - CType(stringSize.Height / 2, Int32)
 
             Case Is = ContentAlignment.MiddleRight
-                X = Convert.ToInt32(Me.Width) - CType(stringSize.Width, Int32)
+                X = Me.Width - CType(stringSize.Width, Int32)
                 Y = Convert.ToInt32(Me.Height / 2) - CType(stringSize.Height / 2, Int32)
 
             Case Is = ContentAlignment.TopCenter
@@ -203,11 +203,11 @@ Public Class MyButton
                 Y = 1
 
             Case Is = ContentAlignment.TopLeft
-                X = Convert.ToInt32(1)
+                X = 1
                 Y = 1
 
             Case Is = ContentAlignment.TopRight
-                X = Convert.ToInt32(Me.Width) - CType(stringSize.Width, Int32)
+                X = Me.Width - CType(stringSize.Width, Int32)
                 Y = 1
 
         End Select
@@ -216,26 +216,26 @@ Public Class MyButton
             Select Case Me.ImageAlign
                 Case Is = ContentAlignment.BottomCenter
                     X2 = Convert.ToInt32(Me.Width / 2) - CType(Me.Image.Width / 2, Int32)
-                    Y2 = Convert.ToInt32(Me.Height) - CType(Me.Image.Height, Int32) - 5
+                    Y2 = Me.Height - Me.Image.Height - 5
 
                 Case Is = ContentAlignment.BottomLeft
-                    X2 = Convert.ToInt32(5)
-                    Y2 = Convert.ToInt32(Me.Height) - CType(Me.Image.Height, Int32) - 5
+                    X2 = 5
+                    Y2 = Me.Height - Me.Image.Height - 5
 
                 Case Is = ContentAlignment.BottomRight
-                    X2 = Convert.ToInt32(Me.Width) - CType(Me.Image.Width, Int32) - 5
-                    Y2 = Convert.ToInt32(Me.Height) - CType(Me.Image.Height, Int32) - 5
+                    X2 = Me.Width - Me.Image.Width - 5
+                    Y2 = Me.Height - Me.Image.Height - 5
 
                 Case Is = ContentAlignment.MiddleCenter
                     X2 = Convert.ToInt32(Me.Width / 2) - CType(Me.Image.Width / 2, Int32)
                     Y2 = Convert.ToInt32(Me.Height / 2) - CType(Me.Image.Height / 2, Int32)
 
                 Case Is = ContentAlignment.MiddleLeft
-                    X2 = Convert.ToInt32(5)
+                    X2 = 5
                     Y2 = Convert.ToInt32(Me.Height / 2) - CType(Me.Image.Height / 2, Int32)
 
                 Case Is = ContentAlignment.MiddleRight
-                    X2 = Convert.ToInt32(Me.Width) - CType(Me.Image.Width, Int32) - 5
+                    X2 = Me.Width - Me.Image.Width - 5
                     Y2 = Convert.ToInt32(Me.Height / 2) - CType(Me.Image.Height / 2, Int32)
 
                 Case Is = ContentAlignment.TopCenter
@@ -243,11 +243,11 @@ Public Class MyButton
                     Y2 = 5
 
                 Case Is = ContentAlignment.TopLeft
-                    X2 = Convert.ToInt32(5)
+                    X2 = 5
                     Y2 = 5
 
                 Case Is = ContentAlignment.TopRight
-                    X2 = Convert.ToInt32(Me.Width) - Convert.ToInt32(Me.Image.Width) - 5
+                    X2 = Me.Width - Me.Image.Width - 5
                     Y2 = 5
 
             End Select

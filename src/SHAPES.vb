@@ -122,7 +122,7 @@ Imports System.Drawing.Font
         Try
 
             Dim g As GraphicsPath = New GraphicsPath
-            Dim center As Integer = CInt(Me.Width) / 2    'x
+            Dim center As Integer = Me.Width / 2    'x
             Dim w As Double = (Me.Height - (center)) / 2
             Dim h As Double = center
 

@@ -349,7 +349,7 @@ Public Class Theme
         Timeout(0.1)
         ' FindForm returns Nothing when the control is not on a form, so this needs a hosting
         ' form.
-        CType(Me.FindForm(), Form).Close()
+        Me.FindForm().Close()
     End Sub
 
     Private Sub PictureBox1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseUp
@@ -394,7 +394,7 @@ Public Class Theme
         If m_MinButton = True Then
             TimerTheme.Enabled = True
             Timeout(0.1)
-            CType(Me.FindForm(), Form).WindowState = FormWindowState.Minimized
+            Me.FindForm().WindowState = FormWindowState.Minimized
         End If
     End Sub
 
