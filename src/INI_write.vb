@@ -389,8 +389,6 @@ err:
     End Sub
 
     Public Sub Set_Cur(ByVal obj As Object, ByVal Res As String)
-        Dim dll As Reflection.Assembly
-        dll = System.Reflection.Assembly.GetExecutingAssembly
         ' The name gets the "DirF." prefix. GetManifestResourceStream returns Nothing when no
         ' resource has that name.
         Dim cur As New Cursor(GetEmbeddedResource("DirF." & Res))

@@ -249,7 +249,7 @@ Module ModApi
 
     ' パスのみを取り出す
     Public Function GetFilePath(ByVal strString As String, Optional ByVal AddSlash As Boolean = True) As String
-        Dim z, J As Integer
+        Dim z As Integer
 
         ' Only the last backslash counts. "C:\Temp\a.jpg" gives "C:\Temp\" or, without AddSlash,
         ' "C:\Temp".

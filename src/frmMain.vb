@@ -223,7 +223,7 @@ Public Class frmMain
             Else
                 UseDir = Chosen
                 MsgBox("指定フォルダ：" & UseDir)
-                Me.DefInstance.StatusBar.Panels.Item(0).Text = "　VB作成フォルダ　：　" & UseDir
+                DefInstance.StatusBar.Panels.Item(0).Text = "　VB作成フォルダ　：　" & UseDir
                 InitVBS_cmd_MouseLeave(InitVBS_cmd, Nothing)
             End If
         End With
@@ -454,7 +454,6 @@ DISP_Error:
             Image_Data_UNZIP()
             Kill(ApriPath + "\Temp\ImageVB6.ZIP")
             Rename(ApriPath + "\Temp\TempFig.jpg", ApriPath + "\Temp\" & RS.Fields("FileName").Value)
-            Targetpath = ApriPath + "\Temp\" & RS.Fields("FileName").Value
             PB1.Value = LoadCnt + 1
             LoadCnt = LoadCnt + 1
             RS.MoveNext()
@@ -536,7 +535,6 @@ NoLoad:
             add_item(Path, File)
             File = Dir()
         End While
-        Dim i As Integer = MaxCnt
         ' ReDim clears every flag; there is one for each file listed, whatever the row count.
         ReDim Loaded(L2.Items.Count)
 NoLoad:
