@@ -113,15 +113,15 @@ Public Class Theme
 
     End Sub
 
-    Public Sub SethWndRgn(ByRef hWnd As Form)
+    Public Sub SethWndRgn(ByRef Frm As Form)
 
         ' Builds the shape as a union of one-pixel-high strips, one per row. CreateRectRgn leaves
         ' out the right and bottom edges, so (x1, y, x2, y + 1) covers exactly row y. With w =
         ' 339, row 0 spans x 239 to 328, which cuts the top-right corner into a curve.
         Dim i, leg, rgn2, rgn1 As Integer
         Dim w, h As Integer
-        w = hWnd.Width
-        h = hWnd.Height
+        w = Frm.Width
+        h = Frm.Height
         rgn1 = CreateRectRgn(w - 100, 0, w - 9, 1)
         rgn2 = CreateRectRgn(w - 104, 1, w - 6, 2)
         ' Mode 2 is RGN_OR, so each strip is added to rgn1. A strip can be freed as soon as it has
@@ -286,7 +286,7 @@ Public Class Theme
         ' The shape goes to the form it was measured from. Once set, the region belongs to the
         ' system, so it is freed here only when SetWindowRgn fails. Turns the hover timer on;
         ' until this call or a button release, no hover images are shown.
-        If SetWindowRgn(hWnd.Handle.ToInt32, rgn1, True) = 0 Then DeleteObject(rgn1)
+        If SetWindowRgn(Frm.Handle.ToInt32, rgn1, True) = 0 Then DeleteObject(rgn1)
         TimerTheme.Enabled = True
     End Sub
 

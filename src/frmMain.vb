@@ -623,17 +623,17 @@ NoLoad:
         End If
 
 
-        ' nH is the scaled P1.Width and nW the scaled P1.Height. Example: a 320x240 P1 gives
-        ' AspectRatio 2, nH 160 and nW 120. After BorderS these become 133 and 100, with offsets
+        ' nW is the scaled P1.Width and nH the scaled P1.Height. Example: a 320x240 P1 gives
+        ' AspectRatio 2, nW 160 and nH 120. After BorderS these become 133 and 100, with offsets
         ' nO2 14 and nO1 30. The image is drawn at (14,30), 133x100, and then inflated 1 pixel
         ' smaller on each side.
-        Dim nH As Integer = P1.Width / AspectRatio
-        Dim nW As Integer = P1.Height / AspectRatio
-        If Strech_Image Then nW = nW / BorderS : nH = nH / BorderS
-        Dim nO1 As Integer = ((PicHeight - nW) / 2)
-        Dim nO2 As Integer = ((PicWidth - nH) / 2)
+        Dim nW As Integer = P1.Width / AspectRatio
+        Dim nH As Integer = P1.Height / AspectRatio
+        If Strech_Image Then nH = nH / BorderS : nW = nW / BorderS
+        Dim nO1 As Integer = ((PicHeight - nH) / 2)
+        Dim nO2 As Integer = ((PicWidth - nW) / 2)
 
-        Dim rectA As New Rectangle(nO2, nO1, nH, nW)
+        Dim rectA As New Rectangle(nO2, nO1, nW, nH)
         Dim rectC As New Rectangle(0, 0, PicWidth, PicHeight)
 
         ' Inflate keeps the image off the 1-pixel frame lines.
