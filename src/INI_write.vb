@@ -281,9 +281,9 @@ err:
         AddHandler pic.MouseUp, AddressOf Mup
     End Sub
     Private Sub Mdown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
-        ' Virtual key 16 is Shift; its state is negative (high bit set) while it is down. A picture
-        ' that fits, or Shift held down, starts a zoom frame instead of a drag.
-        If Not isBigger(sender, ownerPnl, False) Or GetKeyState(16) < 0 Then
+        ' Shift's state is negative (high bit set) while it is down. A picture that fits, or Shift
+        ' held down, starts a zoom frame instead of a drag.
+        If Not isBigger(sender, ownerPnl, False) Or GetKeyState(Keys.ShiftKey) < 0 Then
             Zooming = True
             Set_Cur(sender, "Zoom.cur")
             Zlx = e.X
