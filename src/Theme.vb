@@ -1,6 +1,5 @@
 Option Strict Off
 Option Explicit On 
-Imports ADODB
 Public Class Theme
 
     Public Sub New()
