@@ -4,7 +4,7 @@ Public Class StartTests
     Private ReadOnly IniPath As String = VB6.GetPath() & "\SPVB7.ini"
 
     <Fact>
-    Public Sub Main_WithoutKey_ShowsLicenceThenMainWindowWithJobsBehindTheCheckDisabled()
+    Public Sub Main_WithoutKey_ShowsLicenceThenMainWindowWithFolderAttachAndRunDisabled()
         File.Delete(IniPath.Replace("\", "/"))
         Dim Header As String = "", Disabled As Boolean, Bars As Integer, TempMade As Boolean
         Ui.Run(Sub()
