@@ -24,6 +24,8 @@ Public Class StartTests
                            Dialog.OK_cmd.PerformClick()
                        End Sub)
                    INI_write.Main()
+                   ' A window closed from ShowDialog is only hidden: later tests get a new one.
+                   frmMain.DefInstance.Dispose()
                End Sub)
         Assert.StartsWith(" 超デラックス版 VB.NET作成プログラム", Header)
         Assert.Contains("Version 2.10", Header)
