@@ -25,7 +25,6 @@ Public Class frmMain
     ''' frame.
     ''' </summary>
     Private BorderS As Double = 1.2
-    Private MaxCnt As Integer
 
     Private colts As Color = SystemColors.ControlDark
     Private coltl As Color = SystemColors.Control
@@ -459,9 +458,6 @@ DISP_Error:
             RS.MoveNext()
 
         Loop
-
-        ' MaxCnt keeps the number of rows unpacked.
-        MaxCnt = LoadCnt
 
         RS.Close()
 
